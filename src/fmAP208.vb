@@ -685,6 +685,24 @@ ErrorHandler:
 
     End Sub
 
+    ''' <summary>
+    ''' The keypad asks for the cashier; cancelling leaves txtCasher as it was.
+    ''' </summary>
+    Private Sub cmdCasher_Click(sender As Object, e As EventArgs) Handles cmdCasher.Click
+        On Error GoTo ErrorHandler
+        Dim sInput As String = ""
+        If frmNumKey.ShowInput(sInput, _T("請輸入收銀員代號", ""), Me.txtCasher.Text) Then
+            Me.txtCasher.Text = sInput
+        End If
+NextStep:
+        On Error Resume Next
+        Exit Sub
+ErrorHandler:
+        Call ErrorProc("cmdCasher_Click")
+        Resume NextStep
+        Resume Next
+    End Sub
+
     Private Sub chkTM88form_CheckedChanged(sender As Object, e As EventArgs) Handles chkTM88form.CheckedChanged
         bmBK3.SetChkSetting(CType(sender, CheckBox), "")
     End Sub
