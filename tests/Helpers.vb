@@ -55,7 +55,7 @@ Public Module Helpers
     Public Sub Answer(Of T As Form)(ByVal action As Action(Of T))
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
-                                 Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                 Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType() Is GetType(T))
                                  If frm Is Nothing Then Exit Sub
                                  tmr.Stop()
                                  action(frm)
