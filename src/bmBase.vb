@@ -51,13 +51,17 @@ Public Module bmBase
     End Function
 
     ''' <summary>
-    ''' Shows the file's text in a read-only window.
+    ''' Shows the file's text in a read-only window until OK.
     ''' </summary>
     Public Sub OpenTxtFile(ByVal psFile As String)
-        Dim frm As New Form With {.Text = psFile, .Size = New Size(800, 600)}
-        frm.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, _
-                                           .Dock = DockStyle.Fill, .Text = IO.File.ReadAllText(psFile)})
-        frm.Show()
+        Dim frm As New frmMsg With {.Text = psFile, .ClientSize = New Size(800, 600)}
+        Dim txt As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, _
+                                     .Dock = DockStyle.Fill, .Text = IO.File.ReadAllText(psFile)}
+        frm.lblMsg.Visible = False
+        frm.Controls.Add(txt)
+        txt.BringToFront()
+        frm.ActiveControl = frm.cmdOK
+        frm.ShowDialog()
     End Sub
 
     Public Sub DisplblMsg(ByVal plbl As Label, ByVal psMsg As String, ByVal piMode As Integer)

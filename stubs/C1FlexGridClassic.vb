@@ -30,6 +30,7 @@ Namespace C1.Win.C1FlexGrid.Classic
         Public Property VisualStyle As VisualStyle
 
         Private mSelectionMode As SelModeSettings
+        Private mbNoRow As Boolean
 
         Public Sub New()
             AllowUserToAddRows = False
@@ -82,14 +83,15 @@ Namespace C1.Win.C1FlexGrid.Classic
             End Set
         End Property
 
-        ''' <summary>The picked row, counted from 1; 0 when none is picked.</summary>
+        ''' <summary>The picked row, counted from 1; 0 when none is picked, which lasts until a row is clicked.</summary>
         Public Property Row As Integer
             Get
                 If CurrentCell Is Nothing OrElse SelectedRows.Count = 0 Then Return 0
                 Return CurrentCell.RowIndex + 1
             End Get
             Set(value As Integer)
-                If value < 1 Then
+                mbNoRow = value < 1
+                If mbNoRow Then
                     CurrentCell = Nothing
                     ClearSelection()
                 Else
@@ -98,6 +100,17 @@ Namespace C1.Win.C1FlexGrid.Classic
                 End If
             End Set
         End Property
+
+        ' Showing the grid would otherwise pick its first row.
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If mbNoRow Then Row = 0
+        End Sub
+
+        Protected Overrides Sub OnCellMouseDown(e As DataGridViewCellMouseEventArgs)
+            mbNoRow = False
+            MyBase.OnCellMouseDown(e)
+        End Sub
 
         Default Public Shadows Property Item(ByVal iRow As Integer, ByVal iCol As Integer) As String
             Get

@@ -41,8 +41,7 @@ Namespace C1.Win.C1Sizer
 
         Private Sub Remember(ByVal parent As Control)
             For Each ctl As Control In parent.Controls
-                ' Docked controls and tab pages are placed by their parents.
-                If ctl.Dock = DockStyle.None AndAlso Not TypeOf ctl Is TabPage Then mBounds(ctl) = ctl.Bounds
+                mBounds(ctl) = ctl.Bounds
                 Remember(ctl)
             Next
         End Sub

@@ -9,6 +9,7 @@ Public Class FormTests
         Using frm As fmAP208 = NewForm()
             Assert.Equal("班別|班別|開始時間|結束時間", String.Join("|", Enumerable.Range(0, 4).Select(Function(c) frm.fg0(0, c))))
             Assert.Equal(4, frm.fg0.Rows)
+            Assert.Equal(0, frm.fg0.Row)
             Assert.Equal("2|中班|15:00|23:00", String.Join("|", Enumerable.Range(0, 4).Select(Function(c) frm.fg0(2, c))))
             Assert.Equal(bmBK3.gOPDate, frm.txtOpDate.Text)
             Assert.Equal("U.220929", frm.lblMsg.Text)
@@ -248,10 +249,9 @@ Public Class FormTests
             Raise(frm.lblDate, "OnDoubleClick")
             Assert.Equal("沒找到檔案:" & bmBase.gLOGFile, frm.lblMsg.Text)
             bmBase.WriteLog("a line")
+            Dim sText As Func(Of String) = AnswerMsg(Of frmMsg)()
             Raise(frm.lblDate, "OnDoubleClick")
-            Dim frmLog As Form = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = bmBase.gLOGFile)
-            Assert.Contains("a line", frmLog.Controls(0).Text)
-            frmLog.Close()
+            Assert.EndsWith(" a line" & vbCrLf, sText())
         End Using
     End Sub
 

@@ -73,11 +73,11 @@ Public Module Helpers
                              End Sub)
     End Sub
 
-    ''' <summary>Answers the next message, question or preview, and gives back its text.</summary>
+    ''' <summary>Answers the next message, question, preview or text window, and gives back its text.</summary>
     Public Function AnswerMsg(Of T As frmMsg)(Optional ByVal pbOK As Boolean = True) As Func(Of String)
         Dim sMsg As String = Nothing
         Answer(Of T)(Sub(frm)
-                         sMsg = If(TypeOf frm Is frmVSPBlank, CType(CObj(frm), frmVSPBlank).vsp.Text, frm.lblMsg.Text)
+                         sMsg = frm.lblMsg.Text & String.Concat(frm.Controls.OfType(Of TextBox).Select(Function(txt) txt.Text))
                          If pbOK Then frm.cmdOK.PerformClick() Else frm.cmdCancel.PerformClick()
                      End Sub)
         Return Function() sMsg
