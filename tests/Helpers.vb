@@ -32,6 +32,14 @@ Public Module Helpers
 
     Public Function NewForm() As fmAP208
         Dim frm As New fmAP208
+        ' A dialog that no test answers is closed on the next tick after it is seen, so the test fails instead of hanging.
+        Dim lstSeen As New List(Of Form), tmr As New Timer With {.Interval = 5000, .Enabled = True}
+        AddHandler tmr.Tick, Sub()
+                                 Dim lstOpen As List(Of Form) = Application.OpenForms.OfType(Of frmMsg).Cast(Of Form).ToList()
+                                 lstOpen.Where(Function(f) lstSeen.Contains(f)).ToList().ForEach(Sub(f) f.Close())
+                                 lstSeen = lstOpen
+                             End Sub
+        AddHandler frm.Disposed, Sub() tmr.Dispose()
         frm.Show()
         Application.DoEvents()
         Return frm
