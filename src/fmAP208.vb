@@ -662,7 +662,7 @@ ErrorHandler:
             .CurrentY = .CurrentY + 350
             .Paragraph = _T("交班: _______   接班: _______", "") + vbNewLine
             .CurrentY = .CurrentY + 100 '加一個空行跳位
-            .Paragraph = _T("營業日: ", "") + bmBK3.gOPDate + "(" + bmBase.CWeekDay(bmBK3.gOPDate) + ") " + FormatFS(Now(), "hh:mm")
+            .Paragraph = _T("營業日: ", "") + bmBK3.gOPDate + "(" + bmBase.CWeekDay(bmBK3.gOPDate) + ") " + FormatFS(Now(), "HH:mm")
             .EndDoc()
         End With
 
