@@ -33,7 +33,11 @@ Public Module bmBase
     End Sub
 
     Public Sub WriteLog(ByVal psMsg As String)
-        IO.File.AppendAllText(gLOGFile, Format(Now, "yyyy-MM-dd HH:mm:ss") & " " & psMsg & vbCrLf)
+        AppendTimed(gLOGFile, psMsg)
+    End Sub
+
+    Private Sub AppendTimed(ByVal psFile As String, ByVal psMsg As String)
+        IO.File.AppendAllText(psFile, Format(Now, "yyyy-MM-dd HH:mm:ss") & " " & psMsg & vbCrLf)
     End Sub
 
     ''' <summary>
@@ -41,7 +45,7 @@ Public Module bmBase
     ''' </summary>
     Public Sub ErrorProc(ByVal psProcName As String)
         Dim sMsg As String = psProcName & ": " & Err.Number & " " & Err.Description
-        IO.File.AppendAllText(gERRFile, Format(Now, "yyyy-MM-dd HH:mm:ss") & " " & sMsg & vbCrLf)
+        AppendTimed(gERRFile, sMsg)
         WriteLog(sMsg)
         frmMsg.ShowMsg(sMsg, App.EXEName, False)
     End Sub
