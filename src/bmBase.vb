@@ -61,9 +61,7 @@ Public Module bmBase
         Dim frm As New frmMsg With {.Text = psFile, .ClientSize = New Size(800, 600)}
         Dim txt As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, _
                                      .Dock = DockStyle.Fill, .Text = IO.File.ReadAllText(psFile)}
-        frm.lblMsg.Visible = False
-        frm.Controls.Add(txt)
-        txt.BringToFront()
+        frm.SetBody(txt)
         frm.ActiveControl = frm.cmdOK
         frm.ShowDialog()
     End Sub

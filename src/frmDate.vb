@@ -9,9 +9,8 @@ Public Class frmDate
 
     Public Sub New()
         Me.ClientSize = New Size(420, 280)
-        lblMsg.Visible = False
         cmdCancel.Visible = True
-        Me.Controls.Add(calDate)
+        SetBody(calDate)
     End Sub
 
     ''' <summary>

@@ -25,6 +25,15 @@ Public Class frmMsg
     End Sub
 
     ''' <summary>
+    ''' Puts ctl in the place of the message, above the buttons.
+    ''' </summary>
+    Friend Sub SetBody(ByVal ctl As Control)
+        lblMsg.Visible = False
+        Me.Controls.Add(ctl)
+        ctl.BringToFront()
+    End Sub
+
+    ''' <summary>
     ''' Shows the message until a button is pressed; True for OK. The callers all pass pbFlag False.
     ''' </summary>
     Public Function ShowMsg(ByVal psMsg As String, ByVal psTitle As String, ByVal pbFlag As Boolean) As Boolean

@@ -12,10 +12,8 @@ Public Class frmVSPBlank
     Public Sub New()
         Me.Text = _T("預覽列印", "")
         Me.ClientSize = New Size(820, 600)
-        lblMsg.Visible = False
-        Me.Controls.Add(vsp)
         Me.Controls.Add(fg)
-        vsp.BringToFront()
+        SetBody(vsp)
     End Sub
 
     ''' <summary>
