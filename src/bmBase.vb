@@ -64,6 +64,7 @@ Public Module bmBase
         frm.SetBody(txt)
         frm.ActiveControl = frm.cmdOK
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Public Sub DisplblMsg(ByVal plbl As Label, ByVal psMsg As String, ByVal piMode As Integer)

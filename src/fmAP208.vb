@@ -674,6 +674,7 @@ ErrorHandler:
         vsp.ShowDialog()
 NextStep:
         On Error Resume Next
+        vsp.Dispose()
         Exit Sub
 ErrorHandler:
         Call ErrorProc("cmdCashList_Click")

@@ -51,5 +51,6 @@ Public Module fmAP213
             .EndDoc()
         End With
         vsp.ShowDialog()
+        vsp.Dispose()
     End Sub
 End Module
