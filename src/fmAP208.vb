@@ -625,9 +625,9 @@ ErrorHandler:
             .LineSpacing = 150
             .SpaceBefore = 90
             .CurrentY = .CurrentY + 200
-            .TextAlign = CType(1, VSPrinter8Lib.TextAlignSettings)
+            .TextAlign = VSPrinter8Lib.TextAlignSettings.Center
             .Paragraph = _T("點鈔表", "")
-            .TextAlign = CType(6, VSPrinter8Lib.TextAlignSettings)
+            .TextAlign = VSPrinter8Lib.TextAlignSettings.Left
             sLineData = _T(" 店別: ", "") & bmBK3.gStoreID
             .Paragraph = sLineData
             vsp.AddFGLine(sLineData)
