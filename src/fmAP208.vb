@@ -207,9 +207,8 @@ ErrorHandler:
         sFile = System.IO.Path.GetFileName(sFile)
         Dim vFileInfo As IO.FileInfo
         vFileInfo = My.Computer.FileSystem.GetFileInfo(sPath & "\" & sFile)
-        Dim dt As Object = vFileInfo.CreationTime
         Dim ToolTip1 As New ToolTip()
-        ToolTip1.SetToolTip(Me.lblProgID, dt)
+        ToolTip1.SetToolTip(Me.lblProgID, vFileInfo.CreationTime)
 NextStep:
         On Error Resume Next
         Exit Sub
